@@ -34,7 +34,6 @@ Public Class FootPedal
                 .DataBits = 8
                 .DtrEnable = True
                 .Parity = Parity.None
-                .ParityReplace = &H3F
                 .StopBits = StopBits.One
                 .Handshake = Handshake.None
                 .ReadTimeout = -1
