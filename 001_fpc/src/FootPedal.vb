@@ -36,8 +36,8 @@ Public Class FootPedal
                 .Parity = Parity.None
                 .StopBits = StopBits.One
                 .Handshake = Handshake.None
-                .ReadTimeout = -1
-                .WriteTimeout = -1
+                .ReadTimeout = SerialPort.InfiniteTimeout
+                .WriteTimeout = SerialPort.InfiniteTimeout
                 .RtsEnable = True
                 .Open()
 
