@@ -133,7 +133,7 @@ namespace PrireVan
                         {
                             // horizontal or square image
                             // set the adjustment based on the width
-                            diff = (float)(((float)picBox.Image.Height) / ((float)picBox.Image.Width));
+                            diff = (float)picBox.Image.Height / picBox.Image.Width;
                             diff = panelin.Width * diff;
 
                             // The comparison uses the truncated height, the same value that is
@@ -148,7 +148,7 @@ namespace PrireVan
                             {
                                 // set the height of the image control to the height of the panel
                                 picBox.Height = panelin.Height;
-                                diff = (float)(((float)picBox.Image.Width) / ((float)picBox.Image.Height));
+                                diff = (float)picBox.Image.Width / picBox.Image.Height;
                                 diff = diff * panelin.Height;
                                 picBox.Width = (int)diff;
                             }
@@ -161,7 +161,7 @@ namespace PrireVan
                         {
                             // vertical image
                             //calculate based on the height
-                            diff = (float)(((float)picBox.Image.Width) / ((float)picBox.Image.Height));
+                            diff = (float)picBox.Image.Width / picBox.Image.Height;
                             diff = panelin.Height * diff;
 
                             if (panelin.Width >= (int)diff)
@@ -174,7 +174,7 @@ namespace PrireVan
                             {
                                 // vertical image will not fit horizontal, calculate the width
                                 picBox.Width = panelin.Width;                               
-                                diff = (float)(((float)picBox.Image.Height) / ((float)picBox.Image.Width));
+                                diff = (float)picBox.Image.Height / picBox.Image.Width;
                                 diff = panelin.Width * diff;
                                 picBox.Height = (int)diff;
                             }
