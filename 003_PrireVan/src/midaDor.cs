@@ -13,7 +13,7 @@ namespace PrireVan
         #endregion
 
         #region Private Declared Variables
-        private bool flag = false;
+        private bool fillPanel = false;
         #endregion
 
         #region Constructor
@@ -117,7 +117,7 @@ namespace PrireVan
                 picBox.Image = value;               
                 // Docking is cleared so the size and location set below take effect.
                 picBox.Dock = DockStyle.None;
-                if (value != null && !flag)
+                if (value != null && !fillPanel)
                 {
                     // An image 1 pixel or less in either dimension keeps the picture box's current
                     // size but is still centred below.
@@ -196,7 +196,7 @@ namespace PrireVan
                     else
                         picBox.Left = 0;
                 }
-                else if (value != null && flag)
+                else if (value != null && fillPanel)
                 {
                     // The box fills the panel, and StretchImage then ignores the image's
                     // proportions.
