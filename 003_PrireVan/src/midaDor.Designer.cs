@@ -29,14 +29,14 @@ namespace PrireVan
         private void InitializeComponent()
         {
             this.tableLayoutPanel1 = new System.Windows.Forms.TableLayoutPanel();
-            this.Innpanel = new System.Windows.Forms.Panel();
+            this.panelCaption = new System.Windows.Forms.Panel();
             this.labelImagetext = new System.Windows.Forms.Label();
             this.chBox = new System.Windows.Forms.CheckBox();
-            this.panelin = new System.Windows.Forms.Panel();
+            this.panelImage = new System.Windows.Forms.Panel();
             this.picBox = new System.Windows.Forms.PictureBox();
             this.tableLayoutPanel1.SuspendLayout();
-            this.Innpanel.SuspendLayout();
-            this.panelin.SuspendLayout();
+            this.panelCaption.SuspendLayout();
+            this.panelImage.SuspendLayout();
             ((System.ComponentModel.ISupportInitialize)(this.picBox)).BeginInit();
             this.SuspendLayout();
             // 
@@ -44,8 +44,8 @@ namespace PrireVan
             // 
             this.tableLayoutPanel1.ColumnCount = 1;
             this.tableLayoutPanel1.ColumnStyles.Add(new System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 100F));
-            this.tableLayoutPanel1.Controls.Add(this.Innpanel, 0, 1);
-            this.tableLayoutPanel1.Controls.Add(this.panelin, 0, 0);
+            this.tableLayoutPanel1.Controls.Add(this.panelCaption, 0, 1);
+            this.tableLayoutPanel1.Controls.Add(this.panelImage, 0, 0);
             this.tableLayoutPanel1.Dock = System.Windows.Forms.DockStyle.Fill;
             this.tableLayoutPanel1.Location = new System.Drawing.Point(1, 1);
             this.tableLayoutPanel1.Margin = new System.Windows.Forms.Padding(0);
@@ -56,17 +56,17 @@ namespace PrireVan
             this.tableLayoutPanel1.Size = new System.Drawing.Size(146, 166);
             this.tableLayoutPanel1.TabIndex = 1;
             // 
-            // Innpanel
+            // panelCaption
             // 
-            this.Innpanel.BackColor = System.Drawing.Color.FromArgb(((int)(((byte)(64)))), ((int)(((byte)(64)))), ((int)(((byte)(64)))));
-            this.Innpanel.Controls.Add(this.labelImagetext);
-            this.Innpanel.Controls.Add(this.chBox);
-            this.Innpanel.Dock = System.Windows.Forms.DockStyle.Fill;
-            this.Innpanel.Location = new System.Drawing.Point(0, 144);
-            this.Innpanel.Margin = new System.Windows.Forms.Padding(0);
-            this.Innpanel.Name = "Innpanel";
-            this.Innpanel.Size = new System.Drawing.Size(146, 22);
-            this.Innpanel.TabIndex = 1;
+            this.panelCaption.BackColor = System.Drawing.Color.FromArgb(((int)(((byte)(64)))), ((int)(((byte)(64)))), ((int)(((byte)(64)))));
+            this.panelCaption.Controls.Add(this.labelImagetext);
+            this.panelCaption.Controls.Add(this.chBox);
+            this.panelCaption.Dock = System.Windows.Forms.DockStyle.Fill;
+            this.panelCaption.Location = new System.Drawing.Point(0, 144);
+            this.panelCaption.Margin = new System.Windows.Forms.Padding(0);
+            this.panelCaption.Name = "panelCaption";
+            this.panelCaption.Size = new System.Drawing.Size(146, 22);
+            this.panelCaption.TabIndex = 1;
             // 
             // labelImagetext
             // 
@@ -93,16 +93,16 @@ namespace PrireVan
             this.chBox.CheckedChanged += new System.EventHandler(this.chBox_CheckedChanged);
             this.chBox.Click += new System.EventHandler(this.chBox_Click);
             // 
-            // panelin
+            // panelImage
             // 
-            this.panelin.BackColor = System.Drawing.Color.Silver;
-            this.panelin.Controls.Add(this.picBox);
-            this.panelin.Dock = System.Windows.Forms.DockStyle.Fill;
-            this.panelin.Location = new System.Drawing.Point(0, 0);
-            this.panelin.Margin = new System.Windows.Forms.Padding(0);
-            this.panelin.Name = "panelin";
-            this.panelin.Size = new System.Drawing.Size(146, 144);
-            this.panelin.TabIndex = 0;
+            this.panelImage.BackColor = System.Drawing.Color.Silver;
+            this.panelImage.Controls.Add(this.picBox);
+            this.panelImage.Dock = System.Windows.Forms.DockStyle.Fill;
+            this.panelImage.Location = new System.Drawing.Point(0, 0);
+            this.panelImage.Margin = new System.Windows.Forms.Padding(0);
+            this.panelImage.Name = "panelImage";
+            this.panelImage.Size = new System.Drawing.Size(146, 144);
+            this.panelImage.TabIndex = 0;
             // 
             // picBox
             // 
@@ -129,9 +129,9 @@ namespace PrireVan
             this.Padding = new System.Windows.Forms.Padding(1);
             this.Size = new System.Drawing.Size(148, 168);
             this.tableLayoutPanel1.ResumeLayout(false);
-            this.Innpanel.ResumeLayout(false);
-            this.Innpanel.PerformLayout();
-            this.panelin.ResumeLayout(false);
+            this.panelCaption.ResumeLayout(false);
+            this.panelCaption.PerformLayout();
+            this.panelImage.ResumeLayout(false);
             ((System.ComponentModel.ISupportInitialize)(this.picBox)).EndInit();
             this.ResumeLayout(false);
 
@@ -140,9 +140,9 @@ namespace PrireVan
         #endregion
 
         private System.Windows.Forms.TableLayoutPanel tableLayoutPanel1;
-        private System.Windows.Forms.Panel Innpanel;
+        private System.Windows.Forms.Panel panelCaption;
         private System.Windows.Forms.CheckBox chBox;
-        private System.Windows.Forms.Panel panelin;
+        private System.Windows.Forms.Panel panelImage;
         private System.Windows.Forms.PictureBox picBox;
         private System.Windows.Forms.Label labelImagetext;
 

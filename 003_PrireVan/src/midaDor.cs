@@ -125,7 +125,7 @@ namespace PrireVan
                     {
                         float diff;
 
-                        // The fit uses panelin's size at the moment of assignment, so resizing the
+                        // The fit uses panelImage's size at the moment of assignment, so resizing the
                         // tile later does not refit the picture. For the 146x144 panel and a
                         // 200x100 image, the ratio is 0.5, the height is 146*0.5 = 73, and the box
                         // becomes 146x73.
@@ -134,22 +134,22 @@ namespace PrireVan
                             // horizontal or square image
                             // set the adjustment based on the width
                             diff = (float)picBox.Image.Height / picBox.Image.Width;
-                            diff = panelin.Width * diff;
+                            diff = panelImage.Width * diff;
 
                             // The comparison uses the truncated height, the same value that is
                             // assigned.
-                            if (panelin.Height >= (int)diff)
+                            if (panelImage.Height >= (int)diff)
                             {
                                 // set the width of the image control to the width of the panel  
                                 picBox.Height = (int)diff;
-                                picBox.Width = panelin.Width;
+                                picBox.Width = panelImage.Width;
                             }
                             else
                             {
                                 // set the height of the image control to the height of the panel
-                                picBox.Height = panelin.Height;
+                                picBox.Height = panelImage.Height;
                                 diff = (float)picBox.Image.Width / picBox.Image.Height;
-                                diff = diff * panelin.Height;
+                                diff = diff * panelImage.Height;
                                 picBox.Width = (int)diff;
                             }
                             
@@ -162,20 +162,20 @@ namespace PrireVan
                             // vertical image
                             //calculate based on the height
                             diff = (float)picBox.Image.Width / picBox.Image.Height;
-                            diff = panelin.Height * diff;
+                            diff = panelImage.Height * diff;
 
-                            if (panelin.Width >= (int)diff)
+                            if (panelImage.Width >= (int)diff)
                             {
                                 // vertical image will fit horizontally
                                 picBox.Width = (int)diff;
-                                picBox.Height = panelin.Height;
+                                picBox.Height = panelImage.Height;
                             }
                             else
                             {
                                 // vertical image will not fit horizontal, calculate the width
-                                picBox.Width = panelin.Width;                               
+                                picBox.Width = panelImage.Width;                               
                                 diff = (float)picBox.Image.Height / picBox.Image.Width;
-                                diff = panelin.Width * diff;
+                                diff = panelImage.Width * diff;
                                 picBox.Height = (int)diff;
                             }
                         }
@@ -183,15 +183,15 @@ namespace PrireVan
                     
                     // Integer division rounds each half down. For 146x73, the top is 72 - 36 = 36.
                     // A box as large as the panel is pinned to 0.
-                    if (panelin.Height - picBox.Height > 0)
+                    if (panelImage.Height - picBox.Height > 0)
                     {
-                        picBox.Top = panelin.Height/2 - picBox.Height /2 ;
+                        picBox.Top = panelImage.Height/2 - picBox.Height /2 ;
                     }
                     else
                         picBox.Top = 0;
-                    if (panelin.Width - picBox.Width > 0)
+                    if (panelImage.Width - picBox.Width > 0)
                     {
-                        picBox.Left = panelin.Width / 2 - picBox.Width / 2;
+                        picBox.Left = panelImage.Width / 2 - picBox.Width / 2;
                     }
                     else
                         picBox.Left = 0;
@@ -202,8 +202,8 @@ namespace PrireVan
                     // proportions.
                     picBox.Left = 0;
                     picBox.Top = 0;
-                    picBox.Height = panelin.Height;
-                    picBox.Width = panelin.Width;
+                    picBox.Height = panelImage.Height;
+                    picBox.Width = panelImage.Width;
                 }
 
             }

@@ -28,7 +28,7 @@ namespace PrireVan.Tests
         [Fact]
         public void ViewImageFitsAndCentresThePicture()
         {
-            Panel panel = Part<Panel>("panelin");
+            Panel panel = Part<Panel>("panelImage");
             PictureBox box = Part<PictureBox>("picBox");
             int width = panel.Width, height = panel.Height;
             Assert.True(width > height);
